@@ -646,7 +646,7 @@ Public Class Principal
                 ProgressLabel.Text = msgComprobandoConexiones & comptador.ToString.Trim & " de " & listaproxys.Count.ToString.Trim
             End If
             ProgressLabel.Refresh()
-            If proxytrobat.ip <> IPProxy Then
+            If elproxy.ip <> IPProxy Then
                 If CheckConn.Ping(elproxy.ip) Then
                     ' The copy stored by Add is independent, so proxytrobat can be reused for the
                     ' next match.
