@@ -9,19 +9,25 @@ Module Firefox
         Dim archivos As New List(Of String)
         Dim perfiles As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Mozilla\Firefox\Profiles\"
         For Each perfil As String In IO.Directory.GetDirectories(perfiles)
-            If IO.File.Exists(IO.Path.Combine(perfil, "prefs.js")) Then
-                archivos.Add(IO.Path.Combine(perfil, "prefs.js"))
+            Dim archivo As String = IO.Path.Combine(perfil, "prefs.js")
+            If IO.File.Exists(archivo) Then
+                archivos.Add(archivo)
             End If
         Next
         Return archivos
+    End Function
+
+    'Inici de la línia de prefs.js que dona valor a la preferència
+    Private Function Prefijo(ByVal nombre As String) As String
+        Return "user_pref(""" & nombre & ""","
     End Function
 
     Private Function Preferencia(ByVal nombre As String) As String
         'Valor de la preferència al primer prefs.js que la tingui, sense cometes
         For Each archivo As String In ArchivosPrefs()
             For Each linea As String In IO.File.ReadAllLines(archivo)
-                If linea.StartsWith("user_pref(""" & nombre & """,") Then
-                    Return linea.Substring(nombre.Length + 13).TrimEnd(")"c, ";"c, " "c).Trim(""""c, " "c)
+                If linea.StartsWith(Prefijo(nombre)) Then
+                    Return linea.Substring(Prefijo(nombre).Length).TrimEnd(")"c, ";"c, " "c).Trim(""""c, " "c)
                 End If
             Next
         Next
