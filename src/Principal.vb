@@ -27,8 +27,7 @@ Public Class Principal
     Dim puedeCambiarProxy As Boolean = False
     Dim listaproxys As New List(Of Proxyes) 'Llista de proxys
     ''' <summary>
-    ''' Only CargarListaProxys clears this list. ComprProxysExtras appends to it on every call,
-    ''' including the second call from MensajesAyuda.
+    ''' ComprProxysExtras refills it on every call, including the second call from MensajesAyuda.
     ''' </summary>
     Dim listaproxysbons As New List(Of Proxyes) ' Llista dels proxys que sabem que són correctes
     ''' <summary>
@@ -627,8 +626,8 @@ Public Class Principal
     End Sub
 
     ''' <summary>
-    ''' Pings every entry of listaproxys in list order and appends each one that replies to
-    ''' listaproxysbons. It returns True when at least one replied. The progress text reads "k de
+    ''' Pings every entry of listaproxys in list order and refills listaproxysbons with each one
+    ''' that replies. It returns True when at least one replied. The progress text reads "k de
     ''' N", for example "3 de 17" on the third of 17 proxies.
     ''' </summary>
     Private Function ComprProxysExtras(Optional ByVal mostrarmissatge As Boolean = False) As Boolean
@@ -640,6 +639,7 @@ Public Class Principal
         Dim elproxy As New Proxyes
         Dim proxytrobat As New Proxyes
 
+        listaproxysbons.Clear()
         For Each elproxy In listaproxys
             comptador += 1
             If mostrarmissatge Then

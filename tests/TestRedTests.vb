@@ -114,6 +114,11 @@ Public Class TestRedTests
         Assert.Equal("Fallo en el Proxy", ventana.LabelInfo.Text)
         Assert.Contains("Besalu: " & Besalu, Avisos.Single())
         Assert.DoesNotContain(Barcelona, Avisos.Single())
+
+        'Una segona prova els torna a llistar un sol cop
+        Avisos.Clear()
+        ventana.ButtonIniciar.PerformClick()
+        Assert.Equal(Avisos.Single().IndexOf("Besalu"), Avisos.Single().LastIndexOf("Besalu"))
     End Sub
 
     <RedFact>
