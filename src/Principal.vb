@@ -914,8 +914,8 @@ Public Class Principal
     ''' <summary>
     ''' Config.txt is read by fixed line position: IPNodo, IPSuperNodo, IPProxy, NomNode,
     ''' NomSupernode, Idioma, usuario, the encoded password, then TraceRoute. This order must match
-    ''' what Configuracion.GuardarConfiguracion writes. A shorter file leaves the missing values as
-    ''' Nothing, because ReadLine returns Nothing at end of file.
+    ''' what Configuracion.GuardarConfiguracion writes. ReadLine returns Nothing at end of file, so
+    ''' a shorter file leaves the missing addresses empty and the other missing values as Nothing.
     ''' </summary>
     Private Sub LeerConfiguracion()
         'Comprobamos si existe el archivo:
@@ -927,9 +927,9 @@ Public Class Principal
                 sr = IO.File.OpenText(archivo)
 
                 'Leemos las Variables
-                IPNodo = sr.ReadLine
-                IPSuperNodo = sr.ReadLine
-                IPProxy = sr.ReadLine
+                IPNodo = sr.ReadLine & ""
+                IPSuperNodo = sr.ReadLine & ""
+                IPProxy = sr.ReadLine & ""
                 NomNode = sr.ReadLine
                 NomSupernode = sr.ReadLine
                 Idioma = sr.ReadLine

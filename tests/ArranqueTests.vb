@@ -13,6 +13,15 @@ Public Class ArranqueTests
     End Sub
 
     <Fact>
+    Sub ArchivoCortoPideLosDatosQueFaltan()
+        IO.File.WriteAllLines(Archivo, {"10.1.1.1", "10.1.1.2"})
+        Dim ventana As Principal = Arrancar()
+
+        Assert.Equal("FALTAN CONFIGURAR DATOS", ventana.LabelInfo.Text)
+        Assert.Single(Avisos)
+    End Sub
+
+    <Fact>
     Sub ConfigurarGuardaLoQueLeeElSiguienteArranque()
         IO.File.Delete(Archivo)
         Dim ventana As Principal = Arrancar()
