@@ -134,12 +134,14 @@ Public Class CheckInternetConnection
         Dim Rt As Long = 0
         Dim pingSender As Ping = New Ping
         Try
-            ' -1 comes only from an exception in Send, such as a host name that cannot be
-            ' resolved.
-            Rt = pingSender.Send(hostNameOrAddress).RoundtripTime
+            ' -1 comes from a reply other than Success, such as a time out, or from an exception in
+            ' Send, such as a host name that cannot be resolved.
+            Dim reply As PingReply = pingSender.Send(hostNameOrAddress)
+            Rt = IIf(reply.Status = IPStatus.Success, reply.RoundtripTime, -1)
         Catch ex As Exception
             Rt = -1
         End Try
+        pingSender.Dispose()
         Return Rt
     End Function
 

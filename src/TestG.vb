@@ -28,9 +28,12 @@ Public Class TestG
         Dim ping As New System.Net.NetworkInformation.Ping()
 
         Try
-            Return ping.Send(hostNameOrAddress).RoundtripTime
+            Dim reply As System.Net.NetworkInformation.PingReply = ping.Send(hostNameOrAddress)
+            Return IIf(reply.Status = Net.NetworkInformation.IPStatus.Success, reply.RoundtripTime, -1)
         Catch ex As Exception
             Return -1
+        Finally
+            ping.Dispose()
         End Try
     End Function
 

@@ -12,7 +12,8 @@ End Class
 
 ''' <summary>
 ''' The test run in the stand-in network, started with the listed proxies Barcelona and Besalu up
-''' (README). Node and super node answer on 127.0.0.2 and 127.0.0.3; 192.0.2.1 has no route.
+''' (README). Node and super node answer on 127.0.0.2 and 127.0.0.3; 192.0.2.1 has no route;
+''' 198.51.100.2 has a route but never answers.
 ''' </summary>
 Public Class TestRedTests
     Inherits Programa
@@ -20,6 +21,7 @@ Public Class TestRedTests
     Private Const Barcelona As String = "10.138.27.163"
     Private Const Besalu As String = "10.139.33.2"
     Private Const Inalcanzable As String = "192.0.2.1"
+    Private Const Callado As String = "198.51.100.2"
     Private ReadOnly usuarioRed As String = Environment.GetEnvironmentVariable("MELVILIX_USER")
     Private ReadOnly pwdRed As String = Environment.GetEnvironmentVariable("MELVILIX_PWD")
     Private ReadOnly apagadas As New List(Of String)
@@ -119,6 +121,13 @@ Public Class TestRedTests
         Avisos.Clear()
         ventana.ButtonIniciar.PerformClick()
         Assert.Equal(Avisos.Single().IndexOf("Besalu"), Avisos.Single().LastIndexOf("Besalu"))
+    End Sub
+
+    <RedFact>
+    Sub GetPingMsSinRespuestaDevuelveMenosUno()
+        Assert.InRange(New TestG().GetPingMs("127.0.0.2"), 0L, 1000L)
+        Assert.Equal(-1L, New TestG().GetPingMs(Callado))
+        Assert.Equal(-1L, New CheckInternetConnection().GetPingMs(Callado))
     End Sub
 
     <RedFact>
