@@ -75,9 +75,9 @@ Public Class CheckInternetConnection
         InternetGetConnectedState(proxyFlag, 0)
         Dim Msjl As Boolean = (proxyFlag And ProxyConnection) <> 0
         If Idioma = "Catala" Then
-            Mensaje = "El proxy no està actiu."
+            Mensaje = IIf(Msjl, "El proxy està actiu.", "El proxy no està actiu.")
         Else
-            Mensaje = "El proxy no está activo."
+            Mensaje = IIf(Msjl, "El proxy está activo.", "El proxy no está activo.")
         End If
         Return Msjl
     End Function
