@@ -615,6 +615,7 @@ Public Class Principal
 
 
         Catch ex As Exception
+            ListBoxMensajes.Items.Add(ex.Message)
             ProgressBar1.Value = 100
             ProgressBar1.Refresh()
             ObtenerDatosAdaptadores()
