@@ -24,10 +24,11 @@ Module Firefox
 
     Private Function Preferencia(ByVal nombre As String) As String
         'Valor de la preferència al primer prefs.js que la tingui, sense cometes
+        Dim inicio As String = Prefijo(nombre)
         For Each archivo As String In ArchivosPrefs()
             For Each linea As String In IO.File.ReadAllLines(archivo)
-                If linea.StartsWith(Prefijo(nombre)) Then
-                    Return linea.Substring(Prefijo(nombre).Length).TrimEnd(")"c, ";"c, " "c).Trim(""""c, " "c)
+                If linea.StartsWith(inicio) Then
+                    Return linea.Substring(inicio.Length).TrimEnd(")"c, ";"c, " "c).Trim(""""c, " "c)
                 End If
             Next
         Next
@@ -35,10 +36,11 @@ Module Firefox
     End Function
 
     Private Sub CambiarPreferencia(ByVal nombre As String, ByVal valor As String)
+        Dim inicio As String = Prefijo(nombre)
         For Each archivo As String In ArchivosPrefs()
             Dim lineas As New List(Of String)(IO.File.ReadAllLines(archivo))
-            lineas.RemoveAll(Function(linea) linea.StartsWith("user_pref(""" & nombre & ""","))
-            lineas.Add("user_pref(""" & nombre & """, " & valor & ");")
+            lineas.RemoveAll(Function(linea) linea.StartsWith(inicio))
+            lineas.Add(inicio & " " & valor & ");")
             IO.File.WriteAllLines(archivo, lineas)
         Next
     End Sub
