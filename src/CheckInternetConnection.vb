@@ -45,8 +45,8 @@ Public Class CheckInternetConnection
         InternetGetConnectedState(lanFlag, 0)
         ' Tests a single bit, so other flags set at the same time, such as proxy or RAS, do not
         ' change the result.
-        Dim Msjl As Boolean = (lanFlag And LanConnection) <> 0
-        If Msjl = True Then
+        Dim resultado As Boolean = (lanFlag And LanConnection) <> 0
+        If resultado = True Then
             ' Any value of Idioma other than "Catala" gives the Spanish text.
             If Idioma = "Catala" Then
                 Mensaje = "Connexió a internet via LAN/WLAN"
@@ -56,16 +56,16 @@ Public Class CheckInternetConnection
         Else
             Mensaje = ""
         End If
-        Return Msjl
+        Return resultado
     End Function
 
     ' The function returns True if a modem is connected.
     Function IsModemConnection() As Boolean
         Dim modemFlag As Int32
         InternetGetConnectedState(modemFlag, 0)
-        Dim Msjl As Boolean = (modemFlag And ModemConnection) <> 0
+        Dim resultado As Boolean = (modemFlag And ModemConnection) <> 0
         Mensaje = ""
-        Return Msjl
+        Return resultado
     End Function
 
     ' The function returns True if we are using a proxy server 
@@ -73,13 +73,13 @@ Public Class CheckInternetConnection
     Function IsProxyConnection() As Boolean
         Dim proxyFlag As Int32
         InternetGetConnectedState(proxyFlag, 0)
-        Dim Msjl As Boolean = (proxyFlag And ProxyConnection) <> 0
+        Dim resultado As Boolean = (proxyFlag And ProxyConnection) <> 0
         If Idioma = "Catala" Then
-            Mensaje = IIf(Msjl, "El proxy està actiu.", "El proxy no està actiu.")
+            Mensaje = IIf(resultado, "El proxy està actiu.", "El proxy no està actiu.")
         Else
-            Mensaje = IIf(Msjl, "El proxy está activo.", "El proxy no está activo.")
+            Mensaje = IIf(resultado, "El proxy está activo.", "El proxy no está activo.")
         End If
-        Return Msjl
+        Return resultado
     End Function
 
     ' The function returns True if the system reports an Internet connection, 
@@ -110,9 +110,9 @@ Public Class CheckInternetConnection
     Function IsRasInstalled() As Boolean
         Dim rasFlag As Int32
         InternetGetConnectedState(rasFlag, 0)
-        Dim Msjl As Boolean = (rasFlag And RasInstalled) <> 0
+        Dim resultado As Boolean = (rasFlag And RasInstalled) <> 0
         Mensaje = ""
-        Return Msjl
+        Return resultado
     End Function
 
     Function IpValida(ByVal IP As String) As Boolean
