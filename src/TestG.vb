@@ -56,7 +56,7 @@ Public Class TestG
         Dim ip As System.Net.IPAddress = System.Net.Dns.GetHostEntry(ipAddressOrHostName).AddressList(0)
 
         Dim sb As New System.Text.StringBuilder
-        Dim idioma As String
+        Dim texto As String
 
         Dim traceProcessMsg1 As String = "Traçant la ruta fins el proxy {0} (màxim de {1} salts):"
         Dim traceProcessMsg2 As String = "Trazando la ruta hasta el proxy {0} (máximo de {1} saltos):"
@@ -80,12 +80,12 @@ Public Class TestG
             Dim maxHops As Integer = 30
 
             If General.Idioma = "Catala" Then
-                idioma = traceProcessMsg1
+                texto = traceProcessMsg1
             Else
-                idioma = traceProcessMsg2
+                texto = traceProcessMsg2
             End If
 
-            sb.AppendLine(String.Format(idioma, ip, maxHops))
+            sb.AppendLine(String.Format(texto, ip, maxHops))
             sb.AppendLine()
 
             For hopNum As Integer = 1 To maxHops
@@ -115,12 +115,12 @@ Public Class TestG
                 If (reply.Status = Net.NetworkInformation.IPStatus.Success) Then
                     sb.AppendLine()
                     If General.Idioma = "Catala" Then
-                        idioma = traceCompleteMsg1
+                        texto = traceCompleteMsg1
                     Else
-                        idioma = traceCompleteMsg2
+                        texto = traceCompleteMsg2
                     End If
 
-                    sb.AppendLine(idioma)
+                    sb.AppendLine(texto)
 
                     Exit For
                 Else
