@@ -857,10 +857,10 @@ Public Class Principal
         Dim IPsMaquina As New List(Of String)
 
         Dim Hostname As String = Dns.GetHostName()
-        Dim I_PHostEntry As IPHostEntry = Dns.GetHostEntry(Hostname)
+        Dim HostEntry As IPHostEntry = Dns.GetHostEntry(Hostname)
         ListBoxMensajes.Items.Add("")
         ListBoxMensajes.Items.Add(msgIPActivas)
-        For Each IPAddress As IPAddress In I_PHostEntry.AddressList
+        For Each IPAddress As IPAddress In HostEntry.AddressList
             If CheckConn.IpValida(IPAddress.ToString) Then
                 ListBoxMensajes.Items.Add(IPAddress.ToString)
             End If
