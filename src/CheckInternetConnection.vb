@@ -121,7 +121,7 @@ Public Class CheckInternetConnection
         Dim expresion As New Regex("^(([01]?\d\d?|2[0-4]\d|25[0-5])\.){3}([01]?\d\d?|25[0-5]|2[0-4]\d)$")
         valido = False 'inicializamos la variable 'valido'
         'comparamos el parámetro de entrada con la expresion regular
-        If expresion.IsMatch(IP.ToString()) Then
+        If expresion.IsMatch(IP) Then
             valido = True 'en caso de ser el formato correcto
         End If
         Return valido 'devolvemos el resultado de la función

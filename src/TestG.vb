@@ -7,7 +7,7 @@ Public Class TestG
         Dim TestIP As New Regex("^(([01]?\d\d?|2[0-4]\d|25[0-5])\.){3}([01]?\d\d?|25[0-5]|2[0-4]\d)$")
 
         IpValida = False
-        If TestIP.IsMatch(IP.ToString()) Then
+        If TestIP.IsMatch(IP) Then
             IpValida = True
         Else
             Exit Function
