@@ -824,7 +824,7 @@ Public Class Principal
                     versionesIP += "IPv6"
                 End If
 
-                ListBoxMensajes.Items.Add(msgVersioIP & versionesIP.ToString)
+                ListBoxMensajes.Items.Add(msgVersioIP & versionesIP)
 
                 Dim colIpInfo As UnicastIPAddressInformationCollection = miProperties.UnicastAddresses
                 If Not colIpInfo Is Nothing Then
@@ -1048,15 +1048,12 @@ Public Class Principal
     ''' state, stays unchanged.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim elproxyactual As String
-
         If Button2.Text = msgFireProxyDesactiv Then
             'Desactivar
             DisableProxyFireFox()
             Button2.Text = msgFireProxyActiv
         Else
             'Activar
-            elproxyactual = ""
             If ComboBox1.Text <> "" Then
                 EnableProxyFireFox()
                 CambioProxyFirefox()
